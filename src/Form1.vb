@@ -8,11 +8,9 @@ Public Class Form1
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Dim fileExt As New Dictionary(Of Integer, String)
         fileExt.Add(56, "xls")
-        ' Option Strict is off, so these String keys convert to Integer and fileFrmt lookups find
-        ' them by the numeric code.
-        fileExt.Add("51", "xlsx")
-        fileExt.Add("52", "xlsm")
-        fileExt.Add("50", "xlsb")
+        fileExt.Add(51, "xlsx")
+        fileExt.Add(52, "xlsm")
+        fileExt.Add(50, "xlsb")
 
         ' Zero means no radio button is checked; the check below stops the run on it.
         Dim fileFrmt As Integer = 0 'Excel.XlFileFormat
