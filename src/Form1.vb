@@ -104,18 +104,15 @@ Public Class Form1
     End Sub
 
     Private Sub lvwMain_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles lvwMain.DragDrop
-        Dim filepath3 As String
         filepaths = e.Data.GetData(DataFormats.FileDrop, False)
-        Dim path1 As New FilePathTreat
+        Dim path1 As New filePathTreat
         For Each i As String In filepaths
             ' Dropped folders fail this check and are skipped.
             If My.Computer.FileSystem.FileExists(i) Then
-                filepath3 = path1.GetFileName(i)
-
                 Dim list2 As New ListViewItem
                 ' Numbering continues after rows already in the list.
                 list2.Text = lvwMain.Items.Count + 1   '增加序号    '【2022-6 序号】   '对应于下面语句中list2.SubItems(0).text
-                list2.SubItems.Add(path1.GetFileName(filepath3))        '【2022-6 工作簿名】
+                list2.SubItems.Add(path1.GetFileName(i))        '【2022-6 工作簿名】
                 list2.SubItems.Add("")                      '【2022-6 处理结果】
                 list2.SubItems.Add(i)
                 lvwMain.Items.Add(list2)   '添加一行
