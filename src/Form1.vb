@@ -31,7 +31,7 @@ Public Class Form1
         End If
         '*****************************************************************************
 
-        Dim cls1 As New filePathTreat
+        Dim pathTreat As New filePathTreat
 
         ' The dialog opens only for an empty list; otherwise the rows already listed are
         ' converted.
@@ -47,15 +47,15 @@ Public Class Form1
                     filepaths = filepick.FileNames
                     '【2022-7增加】
                     For Each item As String In filepaths '【2022-7修改】将lvwMain改为filepaths数组
-                        Dim list2 As New ListViewItem
+                        Dim listItem As New ListViewItem
                         ' IndexOf returns the first match, so a path picked twice gets the same
                         ' number.
-                        list2.Text = Array.IndexOf(filepaths, item) + 1  '增加序号   '【2022-6 序号】   '对应于下面语句中list2.SubItems(0).text
-                        list2.SubItems.Add(cls1.GetFileName(item))        '【2022-6 工作簿名】
-                        list2.SubItems.Add("")                      '【2022-6 处理结果】
-                        lvwMain.Items.Add(list2)   '添加一行
+                        listItem.Text = Array.IndexOf(filepaths, item) + 1  '增加序号   '【2022-6 序号】   '对应于下面语句中listItem.SubItems(0).text
+                        listItem.SubItems.Add(pathTreat.GetFileName(item))        '【2022-6 工作簿名】
+                        listItem.SubItems.Add("")                      '【2022-6 处理结果】
+                        lvwMain.Items.Add(listItem)   '添加一行
                         ' The path must be SubItems(3); the loop below reads it by that index.
-                        list2.SubItems.Add(item)      '添加文件路径
+                        listItem.SubItems.Add(item)      '添加文件路径
                     Next
                 Else
                     Exit Sub
@@ -63,17 +63,17 @@ Public Class Form1
             End With
         End If
 
-        Dim app2 As New ExcelCovert
-        Dim fileName2 As String  '文件的路径+名
-        For Each list2 As ListViewItem In lvwMain.Items
-            fileName2 = list2.SubItems(3).Text
-            Label1.Text = "正在处理" & fileName2
-            app2.Covert(fileName2, fileFrmt) 'fileName2表示路径+文件名的全称
+        Dim converter As New ExcelCovert
+        Dim fileName As String  '文件的路径+名
+        For Each listItem As ListViewItem In lvwMain.Items
+            fileName = listItem.SubItems(3).Text
+            Label1.Text = "正在处理" & fileName
+            converter.Covert(fileName, fileFrmt) 'fileName表示路径+文件名的全称
             ' The result is written only after Covert returns; if it throws, the loop ends and
             ' later rows stay blank.
-            list2.SubItems(2).Text = "已转换为 " + fileExt(fileFrmt) + "格式表格"
+            listItem.SubItems(2).Text = "已转换为 " + fileExt(fileFrmt) + "格式表格"
         Next
-        app2.Dispose()
+        converter.Dispose()
         Label1.Text = "转换完成！"    '【2022-7注释】
     End Sub
 
@@ -105,17 +105,17 @@ Public Class Form1
 
     Private Sub lvwMain_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles lvwMain.DragDrop
         filepaths = e.Data.GetData(DataFormats.FileDrop, False)
-        Dim path1 As New filePathTreat
-        For Each i As String In filepaths
+        Dim pathTreat As New filePathTreat
+        For Each item As String In filepaths
             ' Dropped folders fail this check and are skipped.
-            If My.Computer.FileSystem.FileExists(i) Then
-                Dim list2 As New ListViewItem
+            If My.Computer.FileSystem.FileExists(item) Then
+                Dim listItem As New ListViewItem
                 ' Numbering continues after rows already in the list.
-                list2.Text = lvwMain.Items.Count + 1   '增加序号    '【2022-6 序号】   '对应于下面语句中list2.SubItems(0).text
-                list2.SubItems.Add(path1.GetFileName(i))        '【2022-6 工作簿名】
-                list2.SubItems.Add("")                      '【2022-6 处理结果】
-                list2.SubItems.Add(i)
-                lvwMain.Items.Add(list2)   '添加一行
+                listItem.Text = lvwMain.Items.Count + 1   '增加序号    '【2022-6 序号】   '对应于下面语句中listItem.SubItems(0).text
+                listItem.SubItems.Add(pathTreat.GetFileName(item))        '【2022-6 工作簿名】
+                listItem.SubItems.Add("")                      '【2022-6 处理结果】
+                listItem.SubItems.Add(item)
+                lvwMain.Items.Add(listItem)   '添加一行
             End If
         Next
     End Sub
