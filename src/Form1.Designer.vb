@@ -33,7 +33,7 @@ Partial Class Form1
         Me.clmhdNum = CType((New System.Windows.Forms.ColumnHeader()), System.Windows.Forms.ColumnHeader)
         Me.clmhdName = CType((New System.Windows.Forms.ColumnHeader()), System.Windows.Forms.ColumnHeader)
         Me.clmhdResult = CType((New System.Windows.Forms.ColumnHeader()), System.Windows.Forms.ColumnHeader)
-        Me.path = CType((New System.Windows.Forms.ColumnHeader()), System.Windows.Forms.ColumnHeader)
+        Me.clmhdPath = CType((New System.Windows.Forms.ColumnHeader()), System.Windows.Forms.ColumnHeader)
         Me.clr = New System.Windows.Forms.Button()
         Me.rdobnxlsb = New System.Windows.Forms.RadioButton()
         Me.SuspendLayout()
@@ -115,7 +115,7 @@ Partial Class Form1
         '
         Me.lvwMain.AllowDrop = True
         Me.lvwMain.BackColor = System.Drawing.Color.White
-        Me.lvwMain.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.clmhdNum, Me.clmhdName, Me.clmhdResult, Me.path})
+        Me.lvwMain.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.clmhdNum, Me.clmhdName, Me.clmhdResult, Me.clmhdPath})
         Me.lvwMain.HideSelection = False
         Me.lvwMain.Location = New System.Drawing.Point(12, 58)
         Me.lvwMain.Name = "lvwMain"
@@ -139,10 +139,10 @@ Partial Class Form1
         Me.clmhdResult.Text = "处理结果"
         Me.clmhdResult.Width = 158
         '
-        'path
+        'clmhdPath
         '
-        Me.path.Text = "地址"
-        Me.path.Width = 308
+        Me.clmhdPath.Text = "地址"
+        Me.clmhdPath.Width = 308
         '
         'clr
         '
@@ -207,7 +207,7 @@ Partial Class Form1
     Friend WithEvents clmhdName As System.Windows.Forms.ColumnHeader
     Friend WithEvents clmhdResult As System.Windows.Forms.ColumnHeader
     Friend WithEvents clr As System.Windows.Forms.Button
-    Friend WithEvents path As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmhdPath As System.Windows.Forms.ColumnHeader
     Friend WithEvents rdobnxlsb As System.Windows.Forms.RadioButton
 
 End Class
