@@ -47,15 +47,15 @@ Public Class Form1
                     filepaths = filepick.FileNames
                     '【2022-7增加】
                     For Each item As String In filepaths '【2022-7修改】将lvwMain改为filepaths数组
-                        Dim listItem As New ListViewItem
+                        Dim list2 As New ListViewItem
                         ' IndexOf returns the first match, so a path picked twice gets the same
                         ' number.
-                        listItem.Text = Array.IndexOf(filepaths, item) + 1  '增加序号   '【2022-6 序号】   '对应于下面语句中listItem.SubItems(0).text
-                        listItem.SubItems.Add(pathTreat.GetFileName(item))        '【2022-6 工作簿名】
-                        listItem.SubItems.Add("")                      '【2022-6 处理结果】
-                        lvwMain.Items.Add(listItem)   '添加一行
+                        list2.Text = Array.IndexOf(filepaths, item) + 1  '增加序号   '【2022-6 序号】   '对应于下面语句中list2.SubItems(0).text
+                        list2.SubItems.Add(pathTreat.GetFileName(item))        '【2022-6 工作簿名】
+                        list2.SubItems.Add("")                      '【2022-6 处理结果】
+                        lvwMain.Items.Add(list2)   '添加一行
                         ' The path must be SubItems(3); the loop below reads it by that index.
-                        listItem.SubItems.Add(item)      '添加文件路径
+                        list2.SubItems.Add(item)      '添加文件路径
                     Next
                 Else
                     Exit Sub
@@ -65,13 +65,13 @@ Public Class Form1
 
         Dim converter As New ExcelCovert
         Dim fileName As String  '文件的路径+名
-        For Each listItem As ListViewItem In lvwMain.Items
-            fileName = listItem.SubItems(3).Text
+        For Each list2 As ListViewItem In lvwMain.Items
+            fileName = list2.SubItems(3).Text
             Label1.Text = "正在处理" & fileName
             converter.Covert(fileName, fileFrmt) 'fileName表示路径+文件名的全称
             ' The result is written only after Covert returns; if it throws, the loop ends and
             ' later rows stay blank.
-            listItem.SubItems(2).Text = "已转换为 " + fileExt(fileFrmt) + "格式表格"
+            list2.SubItems(2).Text = "已转换为 " + fileExt(fileFrmt) + "格式表格"
         Next
         converter.Dispose()
         Label1.Text = "转换完成！"    '【2022-7注释】
@@ -109,13 +109,13 @@ Public Class Form1
         For Each item As String In filepaths
             ' Dropped folders fail this check and are skipped.
             If My.Computer.FileSystem.FileExists(item) Then
-                Dim listItem As New ListViewItem
+                Dim list2 As New ListViewItem
                 ' Numbering continues after rows already in the list.
-                listItem.Text = lvwMain.Items.Count + 1   '增加序号    '【2022-6 序号】   '对应于下面语句中listItem.SubItems(0).text
-                listItem.SubItems.Add(pathTreat.GetFileName(item))        '【2022-6 工作簿名】
-                listItem.SubItems.Add("")                      '【2022-6 处理结果】
-                listItem.SubItems.Add(item)
-                lvwMain.Items.Add(listItem)   '添加一行
+                list2.Text = lvwMain.Items.Count + 1   '增加序号    '【2022-6 序号】   '对应于下面语句中list2.SubItems(0).text
+                list2.SubItems.Add(pathTreat.GetFileName(item))        '【2022-6 工作簿名】
+                list2.SubItems.Add("")                      '【2022-6 处理结果】
+                list2.SubItems.Add(item)
+                lvwMain.Items.Add(list2)   '添加一行
             End If
         Next
     End Sub
